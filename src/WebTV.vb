@@ -447,6 +447,13 @@ Public Class WebTV
             Next
         End If
     End Sub
+    Private Sub SetTabsNames()
+        'set the title of each channel tab
+        For i As Integer = 0 To lvList.Count - 1
+            Me.tbControl.TabPages(i).Text = tvShowsManager.sTabNames(i)
+        Next
+    End Sub
+
     Private Sub SetDlgMessages()
         'under the menu
         MenuItemMenu.Text = cLang.GetMessage(16)
