@@ -94,10 +94,10 @@ Public Class MsgLang
         DefineMessages()
     End Sub
     Public Sub SetLang(ByVal _iLng As Integer)
-        ' Zero, negative and values above LNGSIZE are replaced by ENG rather than rejected, so
+        ' Zero, negative and values from LNGSIZE up are replaced by ENG rather than rejected, so
         ' callers get no error for a bad code. Both comparisons are always evaluated because Or
         ' does not short-circuit, which is harmless here.
-        If _iLng <= LNG.LNGSTART Or _iLng > LNG.LNGSIZE Then _iLng = LNG.ENG
+        If _iLng <= LNG.LNGSTART Or _iLng >= LNG.LNGSIZE Then _iLng = LNG.ENG
         iLng = _iLng
     End Sub
     ''' <summary>

@@ -181,7 +181,7 @@ Public Class TVShowsManager
                         If Left(sString, 2) = "MM" Then
                             sLink &= Format(dCurrent.AddMonths(Val(Mid(sString, 3))), Mid(sString, 1, 2))
                         End If
-                        If Left(sString, 2) = "yy" Then
+                        If Left(sString, 2) = "yy" And Left(sString, 4) <> "yyyy" Then
                             sLink &= Format(dCurrent.AddYears(Val(Mid(sString, 3))), Mid(sString, 1, 2))
                         End If
                         If Left(sString, 4) = "yyyy" Then

@@ -505,7 +505,7 @@ Public Class WebTV
         Dim sFileName As String
         Dim sReadName As String
 
-        sFileName = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase) & "\" & "WebTVSettings.xml"
+        sFileName = tvShowsManager.GetApplicationPath() & "\" & "WebTVSettings.xml"
         sReadName = ""
 
         ' Clearing drops the designer's placeholder items; the default item and separator are

@@ -40,7 +40,7 @@ Partial Public Class WebTVSetup
         Dim sFileList As New List(Of String)
 
         ' GetFiles throws if the Channel Pack folder does not exist.
-        sFiles = IO.Directory.GetFiles(tvShowsManager.GetApplicationPath() & "\Channel Pack\", "WebTVList *.xml")
+        sFiles = IO.Directory.GetFiles(tvShowsManager.GetApplicationPath() & "\Channel Pack", "WebTVList *.xml")
         iLenAppPath = Len(tvShowsManager.GetApplicationPath() & "\Channel Pack\WebTVList ")
         For Each sFile In sFiles
             ' Mid$ is 1-based and the last 4 characters are ".xml", so only the code between
