@@ -6,7 +6,7 @@
 ''' </summary>
 Public Module Driver
     Public RepoRoot As String
-    Public Answered As New List(Of String)      'texts of the message boxes answered
+    Public Answered As New List(Of String)      'buttons clicked in the message boxes answered
     Private armed As New List(Of Timer)
 
     Public Function AppFile(ByVal sName As String) As String
@@ -57,7 +57,7 @@ Public Module Driver
     Public Sub Answer(ByVal sButton As String)
         WhenShown(Function(f) f.GetType().Name = "MessageBoxForm",
                   Sub(f)
-                      Answered.Add(f.Controls.OfType(Of Label)().Select(Function(l) l.Text).FirstOrDefault())
+                      Answered.Add(sButton)
                       f.Controls.OfType(Of Button)().First(Function(b) b.Text = sButton).PerformClick()
                   End Sub)
     End Sub
@@ -97,8 +97,10 @@ Public Module Driver
 
     ''' <summary>Closes the main window, answering No if it asks to save.</summary>
     Public Sub Quit(ByVal f As WebTV)
-        Answer("No")
-        f.Close()
+        If Not f.IsDisposed Then
+            Answer("No")
+            f.Close()
+        End If
         Reset()
     End Sub
 End Module

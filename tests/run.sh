@@ -3,5 +3,5 @@
 set -e
 cd "$(dirname "$0")/.."
 dotnet build tests/WebTV.Tests.vbproj
-MONO_IOMAP=all mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}/nunit.consolerunner/3.16.3/tools/nunit3-console.exe" \
+MONO_IOMAP=all timeout 600 mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}/nunit.consolerunner/3.16.3/tools/nunit3-console.exe" \
   tests/bin/Debug/net48/WebTV.Tests.dll --noresult
