@@ -10,7 +10,7 @@ Public Module Driver
     Private armed As New List(Of Timer)
 
     Public Function AppFile(ByVal sName As String) As String
-        Return IO.Path.Combine(New TVShowsManager(New MsgLang).GetApplicationPath(), sName)
+        Return IO.Path.Combine(IO.Path.GetDirectoryName(GetType(WebTV).Assembly.Location), sName)     'beside the executable
     End Function
 
     Public Function PlayedLog() As String

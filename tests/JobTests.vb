@@ -95,7 +95,6 @@ Public Class JobTests
         Assert.AreEqual(View.Details, lv.View)
         Assert.AreEqual("Le Magazine", lv.Items(0).Text)
         Assert.AreEqual("Magazine", lv.Items(0).SubItems(1).Text)
-        Assert.AreEqual(lv.Items(0).Text.Length, "Le Magazine".Length)
         Assert.IsNotEmpty(lv.Items(0).SubItems(2).Text)
         Restart()
         Assert.AreEqual({View.LargeIcon, View.Details}, {f.lvTVTab1.View, f.lvTVTab2.View})
