@@ -83,7 +83,6 @@ Public Class RuleTests
     End Sub
 
     <Test> Sub WrittenListReadsBackUnchanged()
-        manager.ReadChannels("WebTVList", Lists(), True, True)
         Dim lvs As List(Of ListView) = Lists()
         manager.ReadChannels("WebTVList", lvs, True, True)
         manager.WriteSelectedChannels("RoundTrip", lvs)
