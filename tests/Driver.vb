@@ -95,12 +95,11 @@ Public Module Driver
         Return lines
     End Function
 
-    ''' <summary>Closes the main window, answering No if it asks to save.</summary>
+    ''' <summary>Closes the main window, answering No if it asks to save; the next Reset disarms the answer.</summary>
     Public Sub Quit(ByVal f As WebTV)
         If Not f.IsDisposed Then
             Answer("No")
             f.Close()
         End If
-        Reset()
     End Sub
 End Module
