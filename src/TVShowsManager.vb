@@ -133,8 +133,8 @@ Public Class TVShowsManager
             sLink = sParse
             ' Index Z into sDays runs from Monday=0 to Sunday=6, since (DayOfWeek + 6) Mod 7
             ' maps Sunday 0 to 6 and Monday 1 to 0. Any character other than '-' marks a
-            ' running day.
-            If Len(sDays) = 7 Then
+            ' running day. Seven '-' (no running day) are taken as no schedule.
+            If Len(sDays) = 7 And sDays <> "-------" Then
                 'Monday=0
                 Z = (dCurrent.DayOfWeek + 6) Mod 7
 
@@ -146,8 +146,7 @@ Public Class TVShowsManager
 
                     dCurrent = dCurrent.AddDays(-1)
                     Z = (dCurrent.DayOfWeek + 6) Mod 7
-                    ' This loop ends only on a day whose character is not '-', so sDays needs
-                    ' at least one such day.
+                    ' This loop ends on a day whose character is not '-', and sDays has one.
                     While sDays(Z) = "-"
                         dCurrent = dCurrent.AddDays(-1)
                         Z = (dCurrent.DayOfWeek + 6) Mod 7
@@ -167,7 +166,7 @@ Public Class TVShowsManager
                     iStart = InStr(iStop + 1, sParse, "*")
                     If iStart <= 0 Then Exit While
                     iStop = InStr(iStart + 1, sParse, "*")
-                    ' An unpaired '*' or an empty "**" ends the scan.
+                    ' An unpaired '*' or an empty "**" ends the scan, and the rest is copied as is.
                     If iStop <= iStart + 1 Then Exit While
                     sLink &= Mid(sParse, iStoped + 1, iStart - iStoped - 1)
                     Dim sString As String = Mid(sParse, iStart + 1, iStop - iStart - 1)
@@ -193,7 +192,7 @@ Public Class TVShowsManager
 
                     iStoped = iStop
                 End While
-                sLink &= Mid(sParse, iStop + 1, Len(sParse) - iStop)
+                sLink &= Mid(sParse, iStoped + 1, Len(sParse) - iStoped)
                 ' Message 3 when the latest broadcast was yesterday, the short date when it
                 ' was earlier, and message 2 stays when it falls today.
                 If dCurrent.AddDays(1).Date = Now.Date Then sText = cLang.GetMessage(3)

@@ -49,6 +49,8 @@ Public Class RuleTests
         Dim weekly As TVShowsManager.TVShow = Show(OnlyOn(d), "20:00", "01:30", "w_*ddMMyy*")
         Assert.AreEqual(Format(d, "dd/MM/yy"), weekly.GetShowDate(Now))
         Assert.AreEqual("w_" & Format(d, "ddMMyy"), weekly.sLink)
+        ' running on no day, a channel has no schedule
+        Assert.AreEqual("Live TV", Show("-------", "20:00", "01:30", "n").GetShowDate(Now))
         ' without running days a channel is live and its link stays as written
         Dim live As TVShowsManager.TVShow = Show("", "20:00", "01:30", "live/*dd*")
         Assert.AreEqual("Live TV", live.GetShowDate(Now))
