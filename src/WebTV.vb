@@ -271,6 +271,7 @@ Public Class WebTV
         End If
         Me.lbShowDateTab1.Visible = bEnabled
         Me.dtShowDateTab1.Visible = bEnabled
+        Me.dtShowDateTab1.Enabled = bEnabled    'RefreshShowsDate takes the picker's date only while enabled
     End Sub
 
     Private Sub cbSetupTabName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSetupTabName.SelectedIndexChanged

@@ -135,8 +135,12 @@ Public Class JobTests
 
     <Test> Sub DateSelectorIsHiddenFromSetupAndRemembered()
         Assert.IsTrue(f.dtShowDateTab1.Visible)
+        f.dtShowDateTab1.Value = Today.AddDays(-3)
         Raise(f.cbSetupAddDTPicker1, "OnClick", EventArgs.Empty)
         Assert.IsFalse(f.dtShowDateTab1.Visible)
+        ' hidden, the selector no longer dates tab 1 once the timer refreshes it
+        Raise(f.Timer1, "OnTick", EventArgs.Empty)
+        Assert.AreEqual("Le Journal" & vbCr & "Today", f.lvTVTab1.Items(0).Text)
         Restart()
         Assert.IsFalse(f.cbSetupAddDTPicker1.Checked)
         Assert.IsFalse(f.dtShowDateTab1.Visible Or f.lbShowDateTab1.Visible)
