@@ -63,8 +63,8 @@ Partial Public Class WebTVSetup
 
         SetDlgMessages()
 
-        ' Tabs with an empty name are skipped. Combo index + 1 equals the tab number only while
-        ' the named tabs come first. sTabNames needs at least lvPreferedList.Count entries.
+        ' Tabs with an empty name are skipped; GetSelectedTab maps the combo index back to the
+        ' tab number. sTabNames needs at least lvPreferedList.Count entries.
         For i As Integer = 1 To lvPreferedList.Count
             'filling tabs
             If tvShowsManager.sTabNames(i - 1) <> "" Then
@@ -109,8 +109,13 @@ Partial Public Class WebTVSetup
     Function GetSelectedTab() As Integer
         Dim iRet As Integer = 0
         Try
-            ' SelectedIndex is -1 with no selection, giving 0 (no tab). Tab numbers are 1-based.
-            iRet = cbTVTab.SelectedIndex + 1
+            ' SelectedIndex is -1 with no selection, giving 0 (no tab). Tab numbers are 1-based,
+            ' and the tabs with an empty name, left out of cbTVTab, are stepped over.
+            Dim iNamed As Integer = cbTVTab.SelectedIndex + 1
+            While iNamed > 0
+                iRet += 1
+                If tvShowsManager.sTabNames(iRet - 1) <> "" Then iNamed -= 1
+            End While
         Catch ex As Exception
             iRet = 0
         End Try

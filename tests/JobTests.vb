@@ -188,6 +188,14 @@ Public Class JobTests
                          Assert.AreEqual({"Le Magazine", "Quiz Night"}, Names(d.lvTVPrefered))
                          Assert.AreEqual("2", d.lbTVPreferedCount.Text)
                      End Sub)
+        ' a tab with no name is left out of the list, and the tabs after it keep their channels
+        RenameTab(0, "")
+        Answer("No")
+        OpenChannels(Sub(d)
+                         Assert.AreEqual({"Shows", "Live", "Kids", "Sport"}, d.cbTVTab.Items)
+                         d.cbTVTab.SelectedIndex = 0
+                         Assert.AreEqual({"Le Magazine", "Quiz Night"}, Names(d.lvTVPrefered))
+                     End Sub)
     End Sub
 
     <Test> Sub ChannelsDialogEditsATab()
