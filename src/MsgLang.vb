@@ -24,8 +24,8 @@ Public Class MsgLang
     End Enum
 
     ''' <summary>
-    ''' Values are implicit from LANGUAGE=1 to MSG_MSG_SAVE_CHANGES=35. Callers pass these as plain
-    ''' integers to GetMessage, so reordering members changes which text an existing number fetches.
+    ''' Values are implicit from LANGUAGE=1 to MSG_MSG_SAVE_CHANGES=35. Callers pass these names to
+    ''' GetMessage, and DefineMessages keys every text by the same names.
     ''' </summary>
     Public Enum MSG
         ' Don't forget to add the correct message in DefineMessages with MSGSIZE

@@ -129,7 +129,7 @@ Public Class TVShowsManager
             End If
             Dim dCurrent As New DateTime(dDate.Year, dDate.Month, dDate.Day, iHour, iMinute, 0)
             Dim Z As Integer
-            sText = cLang.GetMessage(2)
+            sText = cLang.GetMessage(MsgLang.MSG.TODAY)
             sLink = sParse
             ' Index Z into sDays runs from Monday=0 to Sunday=6, since (DayOfWeek + 6) Mod 7
             ' maps Sunday 0 to 6 and Monday 1 to 0. Any character other than '-' marks a
@@ -193,14 +193,14 @@ Public Class TVShowsManager
                     iStoped = iStop
                 End While
                 sLink &= Mid(sParse, iStoped + 1, Len(sParse) - iStoped)
-                ' Message 3 when the latest broadcast was yesterday, the short date when it
-                ' was earlier, and message 2 stays when it falls today.
-                If dCurrent.AddDays(1).Date = Now.Date Then sText = cLang.GetMessage(3)
+                ' YESTERDAY when the latest broadcast was yesterday, the short date when it
+                ' was earlier, and TODAY stays when it falls today.
+                If dCurrent.AddDays(1).Date = Now.Date Then sText = cLang.GetMessage(MsgLang.MSG.YESTERDAY)
                 If dCurrent.AddDays(1) < Now.Date Then sText = Format(dCurrent, "dd/MM/yy")
             Else
-                ' Message 4 for shows without a seven-day schedule, whose sLink is then the
+                ' LIVE for shows without a seven-day schedule, whose sLink is then the
                 ' raw template.
-                sText = cLang.GetMessage(4)
+                sText = cLang.GetMessage(MsgLang.MSG.LIVE)
             End If
             Return sText
         End Function

@@ -62,8 +62,8 @@ Public Class WebTV
         imgListLarge.Images.Add(CType(resources.GetObject("resource"), System.Drawing.Image))
 
         'add all languages in ComboBox
-        For i As Integer = 1 To 6
-            cbSetupLang.Items.Add(cLang.GetMessage(i, 1))
+        For i As Integer = MsgLang.LNG.ENG To MsgLang.LNG.PORTUGUESE
+            cbSetupLang.Items.Add(cLang.GetMessage(i, MsgLang.MSG.LANGUAGE))
         Next
 
         ' SearchPlayers must run before ReadSettings, which selects the stored player by name and
@@ -103,7 +103,7 @@ Public Class WebTV
 
         If tvShowsManager.GetDirty() Then
             'list modified then ask to write the new list
-            If MsgBox(cLang.GetMessage(35), MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            If MsgBox(cLang.GetMessage(MsgLang.MSG.MSG_MSG_SAVE_CHANGES), MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 tvShowsManager.WriteSelectedChannels("WebTVList", lvList)
             End If
         End If
@@ -128,7 +128,7 @@ Public Class WebTV
     Private Sub MenuItemAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemAbout.Click
         Dim frm As New FormAbout
 
-        frm.SetDlgMessages(cLang.GetMessage(17)) 'set title
+        frm.SetDlgMessages(cLang.GetMessage(MsgLang.MSG.MENU_EXIT)) 'set title
         frm.SetVersion(sVersion)
         frm.ShowDialog()
     End Sub
@@ -170,9 +170,9 @@ Public Class WebTV
 
                 Select Case lvList.Item(iTab).View
                     Case Windows.Forms.View.LargeIcon
-                        ' The test compares display text, so it follows message 4 in the current
+                        ' The test compares display text, so it follows LIVE in the current
                         ' language.
-                        If sShowDate <> cLang.GetMessage(4) Then
+                        If sShowDate <> cLang.GetMessage(MsgLang.MSG.LIVE) Then
                             'if show is today, don't show the show date, than show the show type
                             sShowName = sShowName & vbCr & sShowDate
                         Else
@@ -183,7 +183,7 @@ Public Class WebTV
                         sShowType = ""  'ugly 
                         sShowDate = ""  'ugly 
                     Case Windows.Forms.View.SmallIcon
-                        If sShowDate <> cLang.GetMessage(4) Then
+                        If sShowDate <> cLang.GetMessage(MsgLang.MSG.LIVE) Then
                             'if show is today, don't show the show date
                             sShowName = sShowName & "," & sShowDate
                         End If
@@ -426,9 +426,9 @@ Public Class WebTV
             iIndex = CInt(lvList.Item(iNumberList).Items(lvList.Item(iNumberList).SelectedIndices(0)).Tag)
             iPlayer = tvShowsManager.tvShows(iIndex).iPlayer
 
-            ' The clicked item is identified by its text; SetDlgMessages puts message 20 on the
-            ' default item, so both follow the current language.
-            If sender.Text = cLang.GetMessage(20) Then
+            ' The clicked item is identified by its text; SetDlgMessages puts MENU_DEFAULT_PLAYER on
+            ' the default item, so both follow the current language.
+            If sender.Text = cLang.GetMessage(MsgLang.MSG.MENU_DEFAULT_PLAYER) Then
                 'Default player
                 If iPlayer <> 0 Then
                     tvShowsManager.tvShows(iIndex).iPlayer = 0
@@ -457,44 +457,44 @@ Public Class WebTV
 
     Private Sub SetDlgMessages()
         'under the menu
-        MenuItemMenu.Text = cLang.GetMessage(16)
-        MenuItemExitMain.Text = cLang.GetMessage(17)
-        MenuItemAbout.Text = cLang.GetMessage(18)
-        MenuItemViewLargeIcon.Text = cLang.GetMessage(21)
-        MenuItemViewSmallIcon.Text = cLang.GetMessage(22)
-        MenuItemViewDetails.Text = cLang.GetMessage(24)
+        MenuItemMenu.Text = cLang.GetMessage(MsgLang.MSG.MENU_MENU)
+        MenuItemExitMain.Text = cLang.GetMessage(MsgLang.MSG.MENU_EXIT)
+        MenuItemAbout.Text = cLang.GetMessage(MsgLang.MSG.MENU_ABOUT)
+        MenuItemViewLargeIcon.Text = cLang.GetMessage(MsgLang.MSG.MENU_LISTVIEWLARGEICON)
+        MenuItemViewSmallIcon.Text = cLang.GetMessage(MsgLang.MSG.MENU_LISTVIEWSMALLICON)
+        MenuItemViewDetails.Text = cLang.GetMessage(MsgLang.MSG.MENU_LISTVIEWSDETAILS)
 
         'on the main page
-        lbShowDateTab1.Text = cLang.GetMessage(15)
+        lbShowDateTab1.Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_DATE)
 
         'on Setup page
-        lbSetupPlayer.Text = cLang.GetMessage(5)
-        lbSetupTabNames.Text = cLang.GetMessage(7)
-        lbSetupAddDTPicker1.Text = cLang.GetMessage(8)
-        lbSetupChannelOrganize.Text = cLang.GetMessage(9)
-        btSetupChannels.Text = cLang.GetMessage(28)
+        lbSetupPlayer.Text = cLang.GetMessage(MsgLang.MSG.CTRL_LB_SETUP_PLAYER)
+        lbSetupTabNames.Text = cLang.GetMessage(MsgLang.MSG.CTRL_LB_SETUP_TABNAMES)
+        lbSetupAddDTPicker1.Text = cLang.GetMessage(MsgLang.MSG.CTRL_LB_SETUP_DATESELECTOR1)
+        lbSetupChannelOrganize.Text = cLang.GetMessage(MsgLang.MSG.CTRL_LB_SETUP_CHANNELORGANIZE)
+        btSetupChannels.Text = cLang.GetMessage(MsgLang.MSG.BT_SETUP_CHANNELS)
 
         'TAB Setup
-        tbControl.TabPages(lvList.Count).Text = cLang.GetMessage(19) 'Setup
+        tbControl.TabPages(lvList.Count).Text = cLang.GetMessage(MsgLang.MSG.MENU_SETUP) 'Setup
 
         'Change language of big listview
-        lvTVTab1.Columns(0).Text = cLang.GetMessage(12)
-        lvTVTab1.Columns(1).Text = cLang.GetMessage(13)
-        lvTVTab1.Columns(2).Text = cLang.GetMessage(15)
-        lvTVTab2.Columns(0).Text = cLang.GetMessage(12)
-        lvTVTab2.Columns(1).Text = cLang.GetMessage(13)
-        lvTVTab2.Columns(2).Text = cLang.GetMessage(15)
-        lvTVTab3.Columns(0).Text = cLang.GetMessage(12)
-        lvTVTab3.Columns(1).Text = cLang.GetMessage(13)
-        lvTVTab3.Columns(2).Text = cLang.GetMessage(15)
-        lvTVTab4.Columns(0).Text = cLang.GetMessage(12)
-        lvTVTab4.Columns(1).Text = cLang.GetMessage(13)
-        lvTVTab4.Columns(2).Text = cLang.GetMessage(15)
-        lvTVTab5.Columns(0).Text = cLang.GetMessage(12)
-        lvTVTab5.Columns(1).Text = cLang.GetMessage(13)
-        lvTVTab5.Columns(2).Text = cLang.GetMessage(15)
+        lvTVTab1.Columns(0).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_CHANNEL)
+        lvTVTab1.Columns(1).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_TYPE)
+        lvTVTab1.Columns(2).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_DATE)
+        lvTVTab2.Columns(0).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_CHANNEL)
+        lvTVTab2.Columns(1).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_TYPE)
+        lvTVTab2.Columns(2).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_DATE)
+        lvTVTab3.Columns(0).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_CHANNEL)
+        lvTVTab3.Columns(1).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_TYPE)
+        lvTVTab3.Columns(2).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_DATE)
+        lvTVTab4.Columns(0).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_CHANNEL)
+        lvTVTab4.Columns(1).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_TYPE)
+        lvTVTab4.Columns(2).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_DATE)
+        lvTVTab5.Columns(0).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_CHANNEL)
+        lvTVTab5.Columns(1).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_TYPE)
+        lvTVTab5.Columns(2).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_DATE)
 
-        ContextMenuPlayer.MenuItems(0).Text = cLang.GetMessage(20)
+        ContextMenuPlayer.MenuItems(0).Text = cLang.GetMessage(MsgLang.MSG.MENU_DEFAULT_PLAYER)
     End Sub
 
     Private Sub SearchPlayers()
@@ -515,7 +515,7 @@ Public Class WebTV
 
         'add default player in context menu
         mi = New Windows.Forms.MenuItem()
-        mi.Text = cLang.GetMessage(20)
+        mi.Text = cLang.GetMessage(MsgLang.MSG.MENU_DEFAULT_PLAYER)
         ContextMenuPlayer.MenuItems.Add(mi)
         AddHandler mi.Click, AddressOf ContextMenuPlayer_Click
 

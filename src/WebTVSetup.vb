@@ -123,21 +123,21 @@ Partial Public Class WebTVSetup
     End Function
 
     Private Sub SetDlgMessages()
-        lbSetupTab.Text = cLang.GetMessage(6)
-        lbSetupChannelFile.Text = cLang.GetMessage(10)
-        MenuItemExitSetup.Text = cLang.GetMessage(17)
-        lvTVProposal.Columns(0).Text = cLang.GetMessage(12)
-        lvTVProposal.Columns(1).Text = cLang.GetMessage(13)
-        lvTVProposal.Columns(2).Text = cLang.GetMessage(14)
-        lvTVPrefered.Columns(0).Text = cLang.GetMessage(12)
-        lvTVPrefered.Columns(1).Text = cLang.GetMessage(13)
-        lvTVPrefered.Columns(2).Text = cLang.GetMessage(14)
-        btSetupPlay.Text = cLang.GetMessage(29)
-        btSetupItemAdd.Text = cLang.GetMessage(30)
-        btSetupItemUp.Text = cLang.GetMessage(31)
-        btSetupItemDown.Text = cLang.GetMessage(32)
-        btSetupItemRemove.Text = cLang.GetMessage(33)
-        btSetupRemoveAll.Text = cLang.GetMessage(34)
+        lbSetupTab.Text = cLang.GetMessage(MsgLang.MSG.CTRL_LB_SETUP_TAB)
+        lbSetupChannelFile.Text = cLang.GetMessage(MsgLang.MSG.CTRL_LB_SETUP_CHANNELFILE)
+        MenuItemExitSetup.Text = cLang.GetMessage(MsgLang.MSG.MENU_EXIT)
+        lvTVProposal.Columns(0).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_CHANNEL)
+        lvTVProposal.Columns(1).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_TYPE)
+        lvTVProposal.Columns(2).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_TAB)
+        lvTVPrefered.Columns(0).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_CHANNEL)
+        lvTVPrefered.Columns(1).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_TYPE)
+        lvTVPrefered.Columns(2).Text = cLang.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_TAB)
+        btSetupPlay.Text = cLang.GetMessage(MsgLang.MSG.BT_SETUP_ITEM_PLAY)
+        btSetupItemAdd.Text = cLang.GetMessage(MsgLang.MSG.BT_SETUP_ITEM_ADD)
+        btSetupItemUp.Text = cLang.GetMessage(MsgLang.MSG.BT_SETUP_ITEM_UP)
+        btSetupItemDown.Text = cLang.GetMessage(MsgLang.MSG.BT_SETUP_ITEM_DOWN)
+        btSetupItemRemove.Text = cLang.GetMessage(MsgLang.MSG.BT_SETUP_ITEM_DEL)
+        btSetupRemoveAll.Text = cLang.GetMessage(MsgLang.MSG.BT_SETUP_ITEM_CLEAR)
     End Sub
 
     Private Sub SetEditModeControls()
@@ -147,7 +147,7 @@ Partial Public Class WebTVSetup
         btSetupPlay.Enabled = GetSelectedItem(lvTVProposal, lvtvItem, iIndex)
         If bEditMode Then
             'Setting controls for the edit mode
-            btSetupEditSave.Text = cLang.GetMessage(27)
+            btSetupEditSave.Text = cLang.GetMessage(MsgLang.MSG.BT_SETUP_EDIT_END)
             btSetupRemoveAll.Enabled = (lvTVPrefered.Items.Count > 0)
             If GetSelectedItem(lvTVPrefered, lvtvItem, iIndex) Then
                 btSetupItemUp.Enabled = (iIndex <> 0)
@@ -171,7 +171,7 @@ Partial Public Class WebTVSetup
             End If
         Else
             'Setting controls for the view mode
-            btSetupEditSave.Text = cLang.GetMessage(26)
+            btSetupEditSave.Text = cLang.GetMessage(MsgLang.MSG.BT_SETUP_EDIT_START)
             btSetupItemAdd.Enabled = False
             btSetupItemUp.Enabled = False
             btSetupItemDown.Enabled = False
@@ -197,7 +197,7 @@ Partial Public Class WebTVSetup
         Dim sAppPath = tvShowsManager.GetApplicationPath()
 
         ' The placeholder must stay at index 0, because cbTVFile_SelectedIndexChanged subtracts 1.
-        cbTVFile.Items.Add(cLang.GetMessage(25))
+        cbTVFile.Items.Add(cLang.GetMessage(MsgLang.MSG.BT_SETUP_SELECT_COUNTRY))
         For Each sCountry In sCountryCodes
             If System.IO.File.Exists(sAppPath & "\Channel Pack\WebTVList " & sCountry & ".xml") Then
                 cbTVFile.Items.Add(sCountry)
@@ -443,7 +443,7 @@ Partial Public Class WebTVSetup
         ' and the write.
         SaveLastChanges()
         If tvShowsManager.GetDirty() Then
-            If MsgBox(cLang.GetMessage(35), MsgBoxStyle.YesNo, Nothing) = MsgBoxResult.Yes Then    ' User chose Yes.
+            If MsgBox(cLang.GetMessage(MsgLang.MSG.MSG_MSG_SAVE_CHANGES), MsgBoxStyle.YesNo, Nothing) = MsgBoxResult.Yes Then    ' User chose Yes.
                 ' Writes every tab's list, not just the one shown.
                 tvShowsManager.WriteSelectedChannels("WebTVList", lvPreferedList)
             Else                            ' User chose No.
@@ -455,8 +455,8 @@ Partial Public Class WebTVSetup
     End Sub
 
     Private Sub btSetupEditSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btSetupEditSave.Click
-        ' The same button switches modes; its label shows message 26 in view mode and 27 in edit
-        ' mode.
+        ' The same button switches modes; its label shows BT_SETUP_EDIT_START in view mode and
+        ' BT_SETUP_EDIT_END in edit mode.
         bEditMode = Not bEditMode
         SetEditModeControls()
     End Sub
