@@ -4,8 +4,6 @@ Imports System.Windows.Forms
 
 Public Class FormAbout
 
-    Dim sVersion As String
-
     Sub SetVersion(ByVal sStr As String)
 
         lbVersion.Text = sStr

@@ -29,7 +29,7 @@ Public Class TVShowsManager
             ' otherwise hour, minute and delay stay 0. Availability "01:30" gives iReady 90
             ' minutes.
             If Len(_sDays) = 7 Then
-                iHour = Int(Val((Mid(_sTime, 1, 2))))
+                iHour = Int(Val(Mid(_sTime, 1, 2)))
                 iMinute = Int(Val(Mid(_sTime, 4, 2)))
                 iReady = Int(Val(Mid(_sReady, 1, 2)) * 60) + Val(Mid(_sReady, 4, 2))
             End If
@@ -352,7 +352,6 @@ Public Class TVShowsManager
         Cursor.Current = Cursors.WaitCursor
         Dim iGroup As Integer
         Dim iPlayer As Integer
-        Dim iIndex As Integer
         Dim sName As String
         Dim sValue As String
         Dim sAttribute As String
@@ -374,7 +373,6 @@ Public Class TVShowsManager
             End If
         End If
 
-        Dim lvItem As ListViewItem
         Dim tvShow As TVShow
 
         If bClearList Then
@@ -486,7 +484,6 @@ Public Class TVShowsManager
     Public Sub WriteSelectedChannels(ByVal sFileName As String, ByRef lvList As List(Of ListView))
         Cursor.Current = Cursors.WaitCursor
         Dim texts As Integer
-        Dim channels As Integer
         Dim lvSubItem As ListViewItem
 
         Dim sFullPath As String = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
@@ -562,17 +559,14 @@ Public Class TVShowsManager
         iDefaultPlayer = iDefault
     End Sub
     Public Sub PlayCurrentLink(ByRef lvList As ListView)
-        Dim tvShow As TVShow
-        Dim iIndex As Integer
-
         If lvList.SelectedIndices.Count > 0 Then
 
             Dim iPlayer As Integer
             ' Only the first selected item plays.
-            Dim iIndex2 As Integer = lvList.Items(lvList.SelectedIndices(0)).Tag
+            Dim iIndex As Integer = lvList.Items(lvList.SelectedIndices(0)).Tag
 
 
-            iPlayer = tvShows(iIndex2).iPlayer
+            iPlayer = tvShows(iIndex).iPlayer
             ' A show's Player is one-based with 0 meaning the default, while iDefaultPlayer is
             ' zero-based.
             If iPlayer = 0 Then iPlayer = iDefaultPlayer + 1
@@ -584,7 +578,7 @@ Public Class TVShowsManager
                 Try
                     ' sLink holds the link from the most recent GetShowDate call, or the raw
                     ' template if none has run.
-                    System.Diagnostics.Process.Start(sPath, tvShows(iIndex2).sLink)
+                    System.Diagnostics.Process.Start(sPath, tvShows(iIndex).sLink)
 
                 Catch ex As Exception
                     MsgBox("Player not found !")

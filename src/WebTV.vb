@@ -7,7 +7,6 @@ Public Class WebTV
     Dim cLang As New MsgLang
     Dim tvShowsManager As New TVShowsManager(cLang)
     Dim sPlayers As New List(Of String)       'list of players 
-    Dim iFavoritePlayer As Integer = 0        'number of favorite player
     Dim bDoNotUpdate As Boolean               'set to true during init and then the list is not updating to be faster
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
@@ -166,7 +165,7 @@ Public Class WebTV
                 iChannelNumber = CInt(lvList.Item(iTab).Items(i).Tag)
                 sShowName = tvShowsManager.tvShows(iChannelNumber).sName
                 sShowType = tvShowsManager.tvShows(iChannelNumber).sType
-                sShowDate = tvShowsManager.tvShows(iChannelNumber).GetShowDate(dtActualDate).ToString()
+                sShowDate = tvShowsManager.tvShows(iChannelNumber).GetShowDate(dtActualDate)
 
                 Select Case lvList.Item(iTab).View
                     Case Windows.Forms.View.LargeIcon
@@ -245,11 +244,10 @@ Public Class WebTV
         cbSetupLang.SelectedIndex = cLang.GetLangCode() - 1
     End Sub
     Private Sub cbSetupLang_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSetupLang.SelectedIndexChanged
-        SetLang((cbSetupLang.SelectedIndex + 1))
+        SetLang(cbSetupLang.SelectedIndex + 1)
     End Sub
 
     Private Sub cbSetupPlayer_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSetupPlayer.SelectedIndexChanged
-        iFavoritePlayer = Me.cbSetupPlayer.SelectedIndex
         SetRegistry("", "PlayerName", cbSetupPlayer.SelectedItem)
         tvShowsManager.SetVideoPlayers(sPlayers, cbSetupPlayer.SelectedIndex)
     End Sub
@@ -615,7 +613,6 @@ Public Class WebTV
         WebTVSetupDlg.SetShowInfo(Me.tvShowsManager, Me.lvList)
         WebTVSetupDlg.ShowDialog()
 
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(WebTV))
         ' Channels are read again after the dialog so the tabs show its changes.
         tvShowsManager.ReadChannels("WebTVList", lvList, True, True)    'read all channels and set ShowInfo
 
