@@ -19,11 +19,11 @@ Public Class FormAbout
 
     End Sub
 
-    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbPayPal.Click
+    Private Sub pbPayPal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbPayPal.Click
         System.Diagnostics.Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID", "")
     End Sub
 
-    Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemExit.Click
+    Private Sub MenuItemExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemExit.Click
         Me.Close()
     End Sub
 

@@ -56,10 +56,10 @@ Public Class TVShowsManager
             If iIcon = 0 Then
                 Dim Bmp As Bitmap = Nothing
                 Dim iAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
-                Dim sName As String = iAssembly.GetName().Name.ToString()
+                Dim sAssemblyName As String = iAssembly.GetName().Name
                 ' An embedded resource named after the assembly plus the lowercase short name
                 ' takes precedence over the file on disk.
-                Dim MyStream As Stream = iAssembly.GetManifestResourceStream(sName & "." & sIconShortName.ToLower)
+                Dim MyStream As Stream = iAssembly.GetManifestResourceStream(sAssemblyName & "." & sIconShortName.ToLower)
                 If Not (MyStream Is Nothing) Then
                     Bmp = New Bitmap(MyStream)
                     MyStream.Close()
@@ -128,28 +128,28 @@ Public Class TVShowsManager
                 dDate = Now()
             End If
             Dim dCurrent As New DateTime(dDate.Year, dDate.Month, dDate.Day, iHour, iMinute, 0)
-            Dim Z As Integer
+            Dim iDay As Integer
             sText = cLang.GetMessage(MsgLang.MSG.TODAY)
             sLink = sParse
-            ' Index Z into sDays runs from Monday=0 to Sunday=6, since (DayOfWeek + 6) Mod 7
+            ' Index iDay into sDays runs from Monday=0 to Sunday=6, since (DayOfWeek + 6) Mod 7
             ' maps Sunday 0 to 6 and Monday 1 to 0. Any character other than '-' marks a
             ' running day. Seven '-' (no running day) are taken as no schedule.
             If Len(sDays) = 7 And sDays <> "-------" Then
                 'Monday=0
-                Z = (dCurrent.DayOfWeek + 6) Mod 7
+                iDay = (dCurrent.DayOfWeek + 6) Mod 7
 
                 ' If the day is not a running day, or the broadcast is not yet available (air
                 ' time plus iReady minutes), step back to the latest earlier running day. With
                 ' a 20:00 air time and iReady 90, the current day is still skipped at 21:00
                 ' because that is before 21:30.
-                If sDays(Z) = "-" Or Now < dCurrent.AddMinutes(iReady) Then
+                If sDays(iDay) = "-" Or Now < dCurrent.AddMinutes(iReady) Then
 
                     dCurrent = dCurrent.AddDays(-1)
-                    Z = (dCurrent.DayOfWeek + 6) Mod 7
+                    iDay = (dCurrent.DayOfWeek + 6) Mod 7
                     ' This loop ends on a day whose character is not '-', and sDays has one.
-                    While sDays(Z) = "-"
+                    While sDays(iDay) = "-"
                         dCurrent = dCurrent.AddDays(-1)
-                        Z = (dCurrent.DayOfWeek + 6) Mod 7
+                        iDay = (dCurrent.DayOfWeek + 6) Mod 7
                     End While
                 End If
 
@@ -226,7 +226,7 @@ Public Class TVShowsManager
         ' The index is the position the show takes if appended. The constructor has already
         ' added the icon to the image lists even when the show turns out to be a match.
         Dim tvShow As New TVShow(tvShows.Count, _sName, _sCountry, _sType, _iGroup, _iPlayer, _sDays, _sTime, _sReady, _sParse, sIconName, iImageListLarge, iImageListSmall)
-        Dim bIsNew As Boolean = False
+        Dim bFound As Boolean = False
 
         For Each cShow As TVShow In tvShows
             ' Shows are matched by link template. The existing entry takes the new icon,
@@ -242,12 +242,11 @@ Public Class TVShowsManager
                 cShow.iMinute = tvShow.iMinute
 
                 tvShow = cShow
-                ' bIsNew is True here when a match was found.
-                bIsNew = True
+                bFound = True
                 Exit For
             End If
         Next
-        If Not bIsNew Then tvShows.Add(tvShow)
+        If Not bFound Then tvShows.Add(tvShow)
 
         Return tvShow
 
@@ -483,8 +482,8 @@ Public Class TVShowsManager
 
     Public Sub WriteSelectedChannels(ByVal sFileName As String, ByRef lvList As List(Of ListView))
         Cursor.Current = Cursors.WaitCursor
-        Dim texts As Integer
-        Dim lvSubItem As ListViewItem
+        Dim iTab As Integer
+        Dim lvItem As ListViewItem
 
         Dim sFullPath As String = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
         Dim fileName As String = sFullPath & "\" & sFileName & ".xml"
@@ -503,14 +502,14 @@ Public Class TVShowsManager
             writer.WriteEndElement()
 
         Next
-        For texts = 1 To lvList.Count
+        For iTab = 1 To lvList.Count
 
-            For Each lvSubItem In lvList(texts - 1).Items
+            For Each lvItem In lvList(iTab - 1).Items
 
                 writer.WriteStartElement("Channel")
                 ' Channels are written in list order, tab by tab, each looked up by its Tag
                 ' index.
-                tvShow = tvShows(CInt(lvSubItem.Tag))
+                tvShow = tvShows(CInt(lvItem.Tag))
                 If tvShow.iGroup <> 0 Then
                     writer.WriteAttributeString("Tab", tvShow.iGroup)
                 End If

@@ -16,7 +16,7 @@ Public Class WebTV
         dtShowDateTab1.MaxDate = Now().Date     'to have enddate always the current date (for install on device RTC)
     End Sub
 
-    Private Sub TVInfo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub WebTV_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' While True, SetLang and SetListViewMode skip their refreshes; the list is refreshed once
         ' near the end of Load.
         bDoNotUpdate = True                                         'to not update when set items in init
@@ -97,7 +97,7 @@ Public Class WebTV
         Timer1.Enabled = True                           'set timer to update screen (with new date) every x seconds
         bDoNotUpdate = False
     End Sub
-    Private Sub TVInfo_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub WebTV_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Timer1.Enabled = False
 
         If tvShowsManager.GetDirty() Then

@@ -36,7 +36,7 @@ Partial Public Class WebTVSetup
         Dim sFile As String
         Dim iLenAppPath As Integer
         Dim sFiles() As String
-        Dim sTabCode As String
+        Dim sCountryCode As String
         Dim sFileList As New List(Of String)
 
         ' GetFiles throws if the Channel Pack folder does not exist.
@@ -46,8 +46,8 @@ Partial Public Class WebTVSetup
             ' Mid$ is 1-based and the last 4 characters are ".xml", so only the code between
             ' "WebTVList " and the extension is kept. For example, "...\Channel Pack\WebTVList
             ' FR.xml" gives "FR".
-            sTabCode = Mid$(sFile, iLenAppPath + 1, Len(sFile) - iLenAppPath - 4)
-            sFileList.Add(sTabCode)
+            sCountryCode = Mid$(sFile, iLenAppPath + 1, Len(sFile) - iLenAppPath - 4)
+            sFileList.Add(sCountryCode)
         Next
         sFileList.Sort()
 
