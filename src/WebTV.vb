@@ -210,9 +210,9 @@ Public Class WebTV
 
         'read view mode of each tab
         For i As Integer = 1 To lvList.Count
-            ' The mode is stored as the integer value of View; the default 0 is View.LargeIcon. A
-            ' stored value that is not numeric makes CInt throw.
-            SetListViewMode(i, CInt(GetRegistry("ListViews", "ViewMode" & CStr(i), CStr(0))))  '0 is ugly 
+            ' The mode is stored as the integer value of View, by default LargeIcon (0). A stored
+            ' value that is not numeric makes CInt throw.
+            SetListViewMode(i, CInt(GetRegistry("ListViews", "ViewMode" & CStr(i), CStr(Windows.Forms.View.LargeIcon))))
         Next
 
         'Read Show DateTimePicker
