@@ -107,10 +107,10 @@ Public Class JobTests
             f.cbSetupLang.SelectedIndex = i
             texts.SetLang(i + 1)
             Assert.AreEqual(exits(i), f.MenuItemExitMain.Text)
-            Assert.AreEqual(texts.GetMessage(5), f.lbSetupPlayer.Text)
-            Assert.AreEqual(texts.GetMessage(12), f.lvTVTab5.Columns(0).Text)
-            Assert.AreEqual(texts.GetMessage(19), f.tbControl.TabPages(5).Text)
-            Assert.AreEqual("Le Journal" & vbCr & texts.GetMessage(2), f.lvTVTab1.Items(0).Text)
+            Assert.AreEqual(texts.GetMessage(MsgLang.MSG.CTRL_LB_SETUP_PLAYER), f.lbSetupPlayer.Text)
+            Assert.AreEqual(texts.GetMessage(MsgLang.MSG.CTRL_TVLISTCOLUMN_CHANNEL), f.lvTVTab5.Columns(0).Text)
+            Assert.AreEqual(texts.GetMessage(MsgLang.MSG.MENU_SETUP), f.tbControl.TabPages(5).Text)
+            Assert.AreEqual("Le Journal" & vbCr & texts.GetMessage(MsgLang.MSG.TODAY), f.lvTVTab1.Items(0).Text)
         Next
         Restart()
         Assert.AreEqual(5, f.cbSetupLang.SelectedIndex)

@@ -132,7 +132,7 @@ Public Class RuleTests
         For Each iCode As Integer In {0, -1, 7, 8}
             lang.SetLang(MsgLang.LNG.PORTUGUESE)
             lang.SetLang(iCode)
-            Assert.AreEqual({"1", "Exit"}, {lang.GetLangCode().ToString(), lang.GetMessage(17)}, "code " & iCode)
+            Assert.AreEqual({"1", "Exit"}, {lang.GetLangCode().ToString(), lang.GetMessage(MsgLang.MSG.MENU_EXIT)}, "code " & iCode)
         Next
     End Sub
 
